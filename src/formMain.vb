@@ -153,7 +153,7 @@ Public Class formMain
         End If
 
         'Se la cartella destinazione è inclusa in quella sorgente, è un probema: la fermiamo
-        If InStr(txtDest.Text.Trim.ToLower, txtSource.Text.Trim.ToLower & "\") Then
+        If InStr(txtDest.Text.Trim.ToLower, txtSource.Text.Trim.ToLower & Path.DirectorySeparatorChar) Then
             MessageBox.Show(Lang.MsgTargetNotInSource, Lang.Warning, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
