@@ -14,7 +14,8 @@ Module fsync
     Dim LogWriter As StreamWriter
 
     Function Main(ByVal args() As String) As Integer
-        LogWriter = New StreamWriter(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fsync.log"), False)
+        ' fsync.exe gives fsync.log beside it, also when started by a path with backslashes.
+        LogWriter = New StreamWriter(Path.ChangeExtension(Reflection.Assembly.GetExecutingAssembly().Location, ".log"), False)
         Try
             ' The folders come first, so a Linux path that starts with / is not taken for a switch.
             If args.Length < 2 Then Return BadParameters("Source and target folders are required")
