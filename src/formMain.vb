@@ -6,13 +6,6 @@ Public Class formMain
 
     Private Sub formMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' The form still finishes loading after Close is requested here, so the steps below must
-        ' not depend on the tool being present.
-        If Not File.Exists(MyPath & "\fsync\fsync.exe") Then
-            MessageBox.Show("Not found: fsync.exe", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Me.Close()
-        End If
-
         ' Without a saved file only the conservative bit is set, so a first run starts with /C and
         ' the English UI.
         If File.Exists(MyPath & "\settings.xml") Then
@@ -20,6 +13,14 @@ Public Class formMain
         Else
             Settings.Options = 1
             Settings.Language = "en"
+        End If
+
+        ' Close runs the closing handler, which saves the settings, so they are loaded above first.
+        ' The form still finishes loading after Close is requested here, so the steps below must
+        ' not depend on the tool being present.
+        If Not File.Exists(MyPath & "\fsync\fsync.exe") Then
+            MessageBox.Show("Not found: fsync.exe", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.Close()
         End If
 
         Me.Text = Application.ProductName & " 1.0 © Luca Ferri"
@@ -270,8 +271,7 @@ Public Class formMain
                 FBD.SelectedPath = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
             End If
         End If
-        FBD.ShowDialog()
-        If FBD.SelectedPath = "" Then
+        If FBD.ShowDialog() <> Windows.Forms.DialogResult.OK Or FBD.SelectedPath = "" Then
             txtFolder.Text = OldFolder
         Else
             txtFolder.Text = FBD.SelectedPath

@@ -35,6 +35,8 @@ Module Program
     ''' Starts the program as its own Main does and runs Work on the main window once it shows;
     ''' closing that window then ends the program. Each modal dialog that opens meanwhile is
     ''' answered with Answer, and the dialogs' titles are returned. A failure in Work is thrown here.
+    ''' A window closed while loading stays in Mono's OpenForms and leaves a quit message behind,
+    ''' so disposed windows are skipped and DoEvents takes that message.
     ''' </summary>
     Public Function RunProgram(ByVal Work As Action(Of formMain), Optional ByVal Answer As DialogResult = DialogResult.OK) As List(Of String)
         Dim Titles As New List(Of String)
@@ -42,7 +44,7 @@ Module Program
         Using Look As New Timer With {.Interval = 200}, Dialogs As New Timer With {.Interval = 100}
             AddHandler Look.Tick, Sub()
                                       Look.Stop()
-                                      Dim Main As formMain = Application.OpenForms.OfType(Of formMain).First
+                                      Dim Main As formMain = Application.OpenForms.OfType(Of formMain).First(Function(F) Not F.IsDisposed)
                                       Try
                                           Work(Main)
                                       Catch ex As Exception
@@ -61,6 +63,7 @@ Module Program
             Look.Start()
             Dialogs.Start()
             Global.SincroFF.My.MyProject.Application.Run(New String() {})
+            Application.DoEvents()
         End Using
         If Failure IsNot Nothing Then Throw Failure
         Return Titles

@@ -20,6 +20,16 @@ Public Class Tests
                 Expect("&Opzioni", Main.menuOpzioni.Text, "Italian menu")
                 Expect(True, Main.menuLangItalian.Checked, "Italian checked")
             End Sub)
+
+        ' Without the tool the program closes before its window shows and keeps the saved file.
+        Dim Tool As String = Path.Combine(MyPath, "fsync", "fsync.exe")
+        File.Move(Tool, Tool & ".away")
+        Try
+            Expect("Error", String.Join("|", RunProgram(Nothing)), "dialogs")
+        Finally
+            File.Move(Tool & ".away", Tool)
+        End Try
+        Expect("/data/source", New Settings().Load(Path.Combine(MyPath, "settings.xml")).FolderSource, "kept source")
     End Sub
 
     Public Shared Sub LanguageMenuSwitchesTextsAndCloseSavesTheChoice()
@@ -109,6 +119,24 @@ Public Class Tests
 
         ' The missing target inside the source is created on Yes before the containment warning.
         Expect("Error|Information|Warning|Information", String.Join("|", Titles), "dialogs")
+    End Sub
+
+    Public Shared Sub FolderButtonsTakeThePickedFolderAndKeepTheTypedOneOnCancel()
+        Dim Saved As New Settings With {.FolderSource = "/data/source", .FolderDestination = "/data/target"}
+        Saved.Save(Path.Combine(MyPath, "settings.xml"))
+
+        RunProgram(
+            Sub(Main)
+                Main.txtDest.Text = "/data/typed"
+                Main.btnDest.PerformClick()
+                Expect("/data/target", Main.txtDest.Text, "target picked")
+            End Sub)
+        RunProgram(
+            Sub(Main)
+                Main.txtSource.Text = "/data/typed"
+                Main.btnSource.PerformClick()
+                Expect("/data/typed", Main.txtSource.Text, "source after Cancel")
+            End Sub, DialogResult.Cancel)
     End Sub
 
     Public Shared Sub AboutShowsNameVersionAndDescription()
