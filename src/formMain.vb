@@ -101,7 +101,6 @@ Public Class formMain
     ''' </summary>
     Private Sub StartSynchronization()
 
-        Dim mpath As String
         Dim FSyncExitCode As Integer
         Dim ProcessExitTime As Date
         Dim ProcessStartTime As Date
@@ -285,7 +284,7 @@ Public Class formMain
     End Sub
 
     'Menu File - Esci
-    Private Sub EsciToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFile_Esci.Click
+    Private Sub menuFile_Esci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFile_Esci.Click
         Me.Close()
         Exit Sub
     End Sub
